@@ -1,0 +1,38 @@
+Public Class frmSplash
+
+    Public Sub New()
+
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+
+    End Sub
+
+    Private WithEvents mTimer As New Timer
+    Dim mCount As Integer = 1
+
+    Private Sub frmSplash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+
+        Me.Icon = CType(My.Resources.ResourceManager.GetObject("TALRATRA_ICON"), System.Drawing.Icon)
+
+        ' The label counts seconds since load; the timer runs for as long as the form exists.
+        mTimer.Interval = 1000
+        mTimer.Start()
+        lblCount.Text = mCount
+
+        ' The picture depends on whether the clock minute is even or odd at load.
+        If Now.Minute Mod 2 = 0 Then
+            Me.PictureBox1.Image = CType(My.Resources.ResourceManager.GetObject("TALRATRA01"), System.Drawing.Image)
+        Else
+            Me.PictureBox1.Image = CType(My.Resources.ResourceManager.GetObject("TALRATRA02"), System.Drawing.Image)
+        End If
+
+    End Sub
+
+    Private Sub mTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles mTimer.Tick
+        mCount = mCount + 1
+        lblCount.Text = mCount
+    End Sub
+
+End Class
