@@ -94,7 +94,7 @@ Public Class uctOptions
                     mMainDetailRelation = mMainTable.ChildRelations(0)
                     mRelationType = RelationType.ONEtoN
                     Dim dt As DataTable = mMainDetailRelation.ChildTable
-                    If dt.ParentRelations.Count = 1 Then 'this datatable is also the detail in an m-n relation
+                    If dt.ParentRelations.Count = 2 Then 'this datatable is also the detail in an m-n relation
                         Dim relation As DataRelation
                         For Each relation In dt.ParentRelations
                             If relation.RelationName <> mMainDetailRelation.RelationName Then
@@ -182,6 +182,11 @@ Public Class uctOptions
         End Select
     End Sub
     Private Sub gridMain_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles gridMain.CellBeginEdit
+        ' Mono's grid begins editing on Ctrl+C and Ctrl+V too; those keys belong to gridMain_KeyDown.
+        If ModifierKeys = Keys.Control Then
+            e.Cancel = True
+            Exit Sub
+        End If
         Dim cName As String = gridMain.Columns(e.ColumnIndex).Name
         Dim relation As DataRelation
         If mMainTable.ParentRelations.Count > 0 Then
@@ -214,7 +219,9 @@ Public Class uctOptions
     ''' CellClick carries no modifier state, so KeyDown and KeyUp record whether Ctrl is held.
     ''' </summary>
     Private ControlKeyPressed As Boolean = False
-    Private Sub gridMain_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridMain.CellClick
+    Private Sub gridMain_CellClick(ByVal sender As Object, ByVal m As System.Windows.Forms.MouseEventArgs) Handles gridMain.MouseClick
+        ' Mono raises CellClick for no header, so the clicked cell or header is found here.
+        Dim e As DataGridView.HitTestInfo = gridMain.HitTest(m.X, m.Y)
         If ControlKeyPressed Then
             ' Ctrl+click on a header switches to column selection. Ctrl+click on a row header
             ' switches back.
@@ -250,14 +257,16 @@ Public Class uctOptions
     End Sub
     Private Sub gridMain_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gridMain.KeyDown
         ControlKeyPressed = e.Control
-        ' Only the copy format is set here; the grid's own Ctrl+C handling copies afterwards. Row
-        ' copies omit headers, and column copies include them.
+        ' The copy format is set here, then the selection is copied, as Mono's grid has no Ctrl+C of
+        ' its own. Row copies omit headers, and column copies include them.
         If e.Control And e.KeyCode = Keys.C Then
             If gridMain.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect Then
                 gridMain.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableWithoutHeaderText
             Else
                 gridMain.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableWithAutoHeaderText
             End If
+            Dim content As DataObject = gridMain.GetClipboardContent
+            If content IsNot Nothing Then Clipboard.SetDataObject(content)
         ElseIf e.Control And e.KeyCode = Keys.V Then
             ' Pasting only works with exactly one selected row, and that row must be the new row.
             ' Each line becomes a new table row.
@@ -294,9 +303,10 @@ Public Class uctOptions
         If row.IsNewRow Then
             If mMainTable.Columns.Contains("ID") Then
                 ' The new ID is the grid row count including the new row. For example, with 5 rows
-                ' plus the new row it becomes "6".
+                ' plus the new row it becomes "6". Mono's grid adds the data row for the new row only
+                ' after RowEnter, so the ID goes in as the column's default value.
                 Dim new_id As String = gridMain.Rows.Count 'for new row set new ID
-                row.Cells("ID").Value = new_id
+                mMainTable.Columns("ID").DefaultValue = new_id
             End If
         End If
         If mRelationType <> RelationType.None Then
@@ -387,7 +397,7 @@ Public Class uctOptions
                 Dim ret As DialogResult = fSelect.ShowDialog()
                 If ret = Windows.Forms.DialogResult.OK Then
                     Dim row1 As DataRow = mDetailView.Table.NewRow()
-                    row1.Item(mMainDetailRelation.ChildColumns(0).ColumnName) = mMainTable.Rows(gridMain.CurrentRow.Index).Item(mDetailParentRelation.ParentColumns(0).ColumnName)
+                    row1.Item(mMainDetailRelation.ChildColumns(0).ColumnName) = mMainTable.Rows(gridMain.CurrentRow.Index).Item(mMainDetailRelation.ParentColumns(0).ColumnName)
                     row1.Item(fieldname) = fSelect.SelectedRow.Item(targetField)
                     mDetailView.Table.Rows.Add(row1)
                     gridDetail.Refresh()
@@ -405,12 +415,12 @@ Public Class uctOptions
     End Sub
     Private Sub gridDetail_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridDetail.RowEnter
         Dim row As DataGridViewRow = gridDetail.Rows(e.RowIndex)
-        ' When the new row is entered, its foreign key is prefilled from the current master row.
+        ' When the new row is entered, its foreign key is prefilled from the current master row,
+        ' as the column's default value for the data row that the grid adds after RowEnter.
         If e.RowIndex = gridDetail.Rows.Count - 1 And mOnFill = False Then
             If mRelationType = RelationType.ONEtoN Then
                 Dim id As String = gridMain.CurrentRow.Cells(mMainDetailRelation.ParentColumns(0).ColumnName).Value
-                Dim cell As DataGridViewCell = row.Cells(mMainDetailRelation.ChildColumns(0).ColumnName)
-                cell.Value = id
+                mMainDetailRelation.ChildColumns(0).DefaultValue = id
             End If
         End If
     End Sub
@@ -432,6 +442,14 @@ Public Class uctOptions
                     drow.Delete()
                 End If
             End If
+        End If
+    End Sub
+    Private Sub gridDetail_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles gridDetail.KeyDown
+        ' Mono's grid removes the selected rows on Delete without raising UserDeletingRow.
+        If e.KeyCode = Keys.Delete Then
+            For Each row As DataGridViewRow In gridDetail.SelectedRows
+                gridDetail_UserDeletingRow(sender, New DataGridViewRowCancelEventArgs(row))
+            Next
         End If
     End Sub
 

@@ -7,15 +7,15 @@ Imports System.Reflection
 Module TestHelpers
 
     ''' <summary>
-    ''' Runs Answer on the first open form whose type name is FormTypeName, as soon as the
-    ''' message loop of a modal dialog is idle; the test then answers the dialog that Act opens.
+    ''' Runs Answer on each form of the type named FormTypeName that Act shows, as soon as the
+    ''' message loop of the modal dialog is idle, and returns how many there were.
     ''' </summary>
-    Public Sub AnswerDialog(ByVal FormTypeName As String, ByVal Answer As Action(Of Form), ByVal Act As Action)
-        Dim answered As Boolean = False
+    Public Function AnswerDialog(ByVal FormTypeName As String, ByVal Answer As Action(Of Form), ByVal Act As Action) As Integer
+        Dim answered As New List(Of Form)
         Dim handler As EventHandler = Sub(s, e)
                                           For Each f As Form In Application.OpenForms
-                                              If Not answered AndAlso f.GetType.Name = FormTypeName AndAlso f.Visible Then
-                                                  answered = True
+                                              If f.GetType.Name = FormTypeName AndAlso f.Visible AndAlso Not answered.Contains(f) Then
+                                                  answered.Add(f)
                                                   Answer(f)
                                                   Exit For
                                               End If
@@ -27,26 +27,53 @@ Module TestHelpers
         Finally
             RemoveHandler Application.Idle, handler
         End Try
-        Assert.True(answered, FormTypeName & " was not shown")
-    End Sub
-
-    ''' <summary>
-    ''' Answers the next message box with Result and returns its text.
-    ''' </summary>
-    Public Function AnswerMessageBox(ByVal Result As DialogResult, ByVal Act As Action) As String
-        Dim text As String = Nothing
-        AnswerDialog("MessageBoxForm", Sub(f)
-                                           text = CStr(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
-                                           f.DialogResult = Result
-                                       End Sub, Act)
-        Return text
+        Assert.True(answered.Count > 0, FormTypeName & " was not shown")
+        Return answered.Count
     End Function
 
     ''' <summary>
-    ''' Calls a private member of the program's own classes.
+    ''' Answers each message box that Act shows with Result and returns their texts.
+    ''' </summary>
+    Public Function AnswerMessageBoxes(ByVal Result As DialogResult, ByVal Act As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        AnswerDialog("MessageBoxForm", Sub(f)
+                                           texts.Add(CStr(GetPrivate(f, "msgbox_text")))
+                                           f.DialogResult = Result
+                                       End Sub, Act)
+        Return texts
+    End Function
+
+    ''' <summary>
+    ''' Types FileName into the file dialog that Act opens and confirms it.
+    ''' </summary>
+    Public Sub AnswerFileDialog(ByVal FileName As String, ByVal Act As Action)
+        AnswerDialog("DialogForm", Sub(f)
+                                       Dim dialog As Object = GetPrivate(f, "owner")
+                                       CType(GetPrivate(dialog, "fileNameComboBox"), ComboBox).Text = FileName
+                                       CType(GetPrivate(dialog, "openSaveButton"), Button).PerformClick()
+                                   End Sub, Act)
+    End Sub
+
+    ''' <summary>
+    ''' Reads a private field, also one that a base class declares.
+    ''' </summary>
+    Public Function GetPrivate(ByVal Target As Object, ByVal Name As String) As Object
+        Dim t As Type = Target.GetType
+        Do Until t.GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance) IsNot Nothing
+            t = t.BaseType
+        Loop
+        Return t.GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Target)
+    End Function
+
+    ''' <summary>
+    ''' Calls a private or protected method, also one that a base class declares.
     ''' </summary>
     Public Function CallPrivate(ByVal Target As Object, ByVal Name As String, ByVal ParamArray Args() As Object) As Object
-        Return Target.GetType.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Target, Args)
+        Dim t As Type = Target.GetType
+        Do Until t.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly) IsNot Nothing
+            t = t.BaseType
+        Loop
+        Return t.GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance Or BindingFlags.DeclaredOnly).Invoke(Target, Args)
     End Function
 
     ''' <summary>
@@ -55,5 +82,16 @@ Module TestHelpers
     Public Sub ResetSettings()
         Global.Talratra.XMLEditor.My.MySettings.Default.Reset()
     End Sub
+
+    ''' <summary>
+    ''' The main window as the program starts it, shown, with XSDRepository set to Repository.
+    ''' </summary>
+    Public Function StartMain(Optional ByVal Repository As String = "") As frmMain
+        ResetSettings()
+        Dim frm As New frmMain
+        Global.Talratra.XMLEditor.My.MySettings.Default.XSDRepository = Repository
+        frm.Show()
+        Return frm
+    End Function
 
 End Module
