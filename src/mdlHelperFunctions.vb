@@ -3,6 +3,7 @@ Module mdlHelperFunctions
     Public Function ReduceFilePath(ByVal Path As String, ByVal Length As Integer) As String
 
         Dim mPathShort As String = Path
+        Dim mSeparator As String = IO.Path.DirectorySeparatorChar
 
         If mPathShort.Length > Length Then
 
@@ -16,11 +17,11 @@ Module mdlHelperFunctions
             ' can still exceed Length.
             Do
                 ' remove first level
-                If Not mPathShort.Contains("\") Then Exit Do
-                mPathShort = mPathShort.Remove(0, mPathShort.IndexOf("\") + 1)
+                If Not mPathShort.Contains(mSeparator) Then Exit Do
+                mPathShort = mPathShort.Remove(0, mPathShort.IndexOf(mSeparator) + 1)
             Loop Until mPathShort.Length < Length
 
-            mPathShort = mPathStart & "...\" & mPathShort
+            mPathShort = mPathStart & "..." & mSeparator & mPathShort
 
         End If
 

@@ -56,7 +56,8 @@ Module TestData
     ''' A new folder with Club.xml (data only, no schema) and the subfolder xsd holding Club.xsd.
     ''' </summary>
     Public Function WriteClub() As FileInfo
-        Dim folder As String = Path.Combine(Path.GetTempPath, "xmleditor-" & Guid.NewGuid.ToString("N"))
+        ' Short folder names, so that the recent list shows them (LastProject_FilePathLength).
+        Dim folder As String = Path.Combine(Path.GetTempPath, "x" & Guid.NewGuid.ToString("N").Substring(0, 4))
         Directory.CreateDirectory(Path.Combine(folder, "xsd"))
         Dim ds As DataSet = MakeClub()
         ds.WriteXmlSchema(Path.Combine(folder, "xsd", "Club.xsd"))

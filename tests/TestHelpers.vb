@@ -80,7 +80,14 @@ Module TestHelpers
     ''' Sets the user settings back to their defaults, so that no test sees another's recent files.
     ''' </summary>
     Public Sub ResetSettings()
-        Global.Talratra.XMLEditor.My.MySettings.Default.Reset()
+        Dim settings = Global.Talratra.XMLEditor.My.MySettings.Default
+        ' Under Mono, Reset left the saved values in place, so each default is written instead.
+        For Each p As Configuration.SettingsProperty In settings.Properties
+            If p.Attributes.Contains(GetType(Configuration.UserScopedSettingAttribute)) Then
+                settings(p.Name) = Convert.ChangeType(p.DefaultValue, p.PropertyType)
+            End If
+        Next
+        settings.Save()
     End Sub
 
     ''' <summary>
