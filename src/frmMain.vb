@@ -32,7 +32,7 @@ Public Class frmMain
             ' The language is set only for "DE" or "EN", in any case and with surrounding spaces.
             ' Any other value keeps the system UI culture. This must run before
             ' InitializeComponent, because ApplyResources reads CurrentUICulture.
-            Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(My.Settings.Language)
+            Threading.Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(Trim(My.Settings.Language))
         End If
         InitializeComponent()
 
