@@ -414,7 +414,6 @@ Public Class uctOptions
         End If
     End Sub
     Private Sub gridDetail_RowEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles gridDetail.RowEnter
-        Dim row As DataGridViewRow = gridDetail.Rows(e.RowIndex)
         ' When the new row is entered, its foreign key is prefilled from the current master row,
         ' as the column's default value for the data row that the grid adds after RowEnter.
         If e.RowIndex = gridDetail.Rows.Count - 1 And mOnFill = False Then
