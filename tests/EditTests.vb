@@ -110,11 +110,19 @@ Public Class EditTests
         CallPrivate(Grid, "OnMouseClick", m)
     End Sub
 
-    Private Sub DoubleClickRow(ByVal f As Form, ByVal Row As Integer)
-        Dim sel As frmSelect = f
-        sel.gridSelect.CurrentCell = sel.gridSelect.Rows(Row).Cells(0)
-        CallPrivate(sel.gridSelect, "OnDoubleClick", EventArgs.Empty)
-    End Sub
+    ''' <summary>
+    ''' Double-clicks the first row of the frmSelect that Act opens; returns how many it listed.
+    ''' </summary>
+    Private Function PickFirst(ByVal Act As Action) As Integer
+        Dim listed As Integer
+        AnswerDialog("frmSelect", Sub(f)
+                                      Dim sel As frmSelect = f
+                                      listed = sel.gridSelect.Rows.Count
+                                      sel.gridSelect.CurrentCell = sel.gridSelect.Rows(0).Cells(0)
+                                      CallPrivate(sel.gridSelect, "OnDoubleClick", EventArgs.Empty)
+                                  End Sub, Act)
+        Return listed
+    End Function
 
     <Fact>
     Public Sub PickerPutsTheParentKeyIntoTheCellAndClosingLeavesIt()
@@ -123,13 +131,8 @@ Public Class EditTests
         Dim grid As DataGridView = frm.uctOptions.gridMain
         Dim players As DataTable = Data(frm).Tables("Player")
         grid.CurrentCell = grid.Rows(2).Cells("TeamID")
-        Dim listed As Integer
-        AnswerDialog("frmSelect", Sub(f)
-                                      listed = CType(f, frmSelect).gridSelect.Rows.Count
-                                      DoubleClickRow(f, 0)
-                                  End Sub, Sub() grid.BeginEdit(False))
+        Assert.Equal(2, PickFirst(Sub() grid.BeginEdit(False)))
         grid.EndEdit()
-        Assert.Equal(2, listed)
         Assert.Equal(1, players.Rows(2)("TeamID"))
 
         AnswerDialog("frmSelect", Sub(f) f.Close(), Sub() grid.BeginEdit(False))
@@ -223,12 +226,7 @@ Public Class EditTests
 
         ' The picker lists only the student not yet linked.
         detail.CurrentCell = detail.Rows(2).Cells(0)
-        Dim listed As Integer
-        AnswerDialog("frmSelect", Sub(f)
-                                      listed = CType(f, frmSelect).gridSelect.Rows.Count
-                                      DoubleClickRow(f, 0)
-                                  End Sub, Sub() CallPrivate(detail, "OnDoubleClick", EventArgs.Empty))
-        Assert.Equal(1, listed)
+        Assert.Equal(1, PickFirst(Sub() CallPrivate(detail, "OnDoubleClick", EventArgs.Empty)))
         Assert.Equal(4, detail.RowCount)
         Assert.Single(links.Select("CourseID = 10 AND StudentID = 300"))
 
