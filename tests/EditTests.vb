@@ -93,12 +93,6 @@ Public Class EditTests
         frm.Dispose()
     End Sub
 
-    Private Sub TypeInto(ByVal Grid As DataGridView, ByVal Cell As DataGridViewCell, ByVal Text As String)
-        Grid.CurrentCell = Cell
-        Grid.BeginEdit(False)
-        Grid.EditingControl.Text = Text
-    End Sub
-
     ''' <summary>
     ''' A mouse click on the middle of a cell or, with -1 as index, of a header.
     ''' </summary>

@@ -7,13 +7,6 @@ Public Class MainWindowTests
 
     Private ReadOnly Settings As Global.Talratra.XMLEditor.My.MySettings = Global.Talratra.XMLEditor.My.MySettings.Default
 
-    ''' <summary>
-    ''' Closes the window as the user does and answers the save question with Answer.
-    ''' </summary>
-    Private Function CloseWindow(ByVal frm As frmMain, ByVal Answer As DialogResult) As List(Of String)
-        Return AnswerMessageBoxes(Answer, AddressOf frm.Close)
-    End Function
-
     <Fact>
     Public Sub RecentFilesNewestFirstReopenedAndKeptAcrossRuns()
         Dim a As FileInfo = WriteClub(), b As FileInfo = WriteClub(), c As FileInfo = WriteClub()
@@ -30,7 +23,7 @@ Public Class MainWindowTests
         Assert.EndsWith("\" & a.Directory.Name & "\Club.xml", frm.Text)
         Assert.EndsWith(a.Directory.Name & Path.DirectorySeparatorChar & "Club.xml", frm.miLastProject01.Text)
         Assert.EndsWith(c.Directory.Name & Path.DirectorySeparatorChar & "Club.xml", frm.miLastProject02.Text)
-        CloseWindow(frm, DialogResult.No)
+        AnswerMessageBoxes(DialogResult.No, AddressOf frm.Close)
 
         ' The next run reopens the newest file; a file that is gone drops out.
         c.Delete()
@@ -56,9 +49,7 @@ Public Class MainWindowTests
         Dim frm As frmMain = StartMain(Path.Combine(file.DirectoryName, "xsd"))
         AnswerFileDialog(file.FullName, AddressOf frm.miOpen.PerformClick)
         Dim grid As DataGridView = frm.uctOptions.gridMain
-        grid.CurrentCell = grid.Rows(1).Cells("Title")
-        grid.BeginEdit(False)
-        grid.EditingControl.Text = "Music"
+        TypeInto(grid, grid.Rows(1).Cells("Title"), "Music")
         ' File > Close asks once, Yes saves, and the settings are stored as the program ends.
         Assert.Equal({Global.Talratra.XMLEditor.My.Resources.FrmMain_SaveChanges2}, AnswerMessageBoxes(DialogResult.Yes, AddressOf frm.miClose.PerformClick))
         Assert.Contains("<Title>Music</Title>", IO.File.ReadAllText(file.FullName))

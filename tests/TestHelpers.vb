@@ -91,6 +91,15 @@ Module TestHelpers
     End Sub
 
     ''' <summary>
+    ''' Types Text into Cell as the user does, leaving the cell in edit mode.
+    ''' </summary>
+    Public Sub TypeInto(ByVal Grid As DataGridView, ByVal Cell As DataGridViewCell, ByVal Text As String)
+        Grid.CurrentCell = Cell
+        Grid.BeginEdit(False)
+        Grid.EditingControl.Text = Text
+    End Sub
+
+    ''' <summary>
     ''' The main window as the program starts it, shown, with XSDRepository set to Repository.
     ''' </summary>
     Public Function StartMain(Optional ByVal Repository As String = "") As frmMain
