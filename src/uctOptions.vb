@@ -397,7 +397,7 @@ Public Class uctOptions
                 Dim ret As DialogResult = fSelect.ShowDialog()
                 If ret = Windows.Forms.DialogResult.OK Then
                     Dim row1 As DataRow = mDetailView.Table.NewRow()
-                    row1.Item(mMainDetailRelation.ChildColumns(0).ColumnName) = mMainTable.Rows(gridMain.CurrentRow.Index).Item(mMainDetailRelation.ParentColumns(0).ColumnName)
+                    row1.Item(mMainDetailRelation.ChildColumns(0).ColumnName) = gridMain.CurrentRow.Cells(mMainDetailRelation.ParentColumns(0).ColumnName).Value
                     row1.Item(fieldname) = fSelect.SelectedRow.Item(targetField)
                     mDetailView.Table.Rows.Add(row1)
                     gridDetail.Refresh()

@@ -214,7 +214,9 @@ Public Class EditTests
         Dim grid As DataGridView = frm.uctOptions.gridMain
         Dim detail As DataGridView = frm.uctOptions.gridDetail
         Dim links As DataTable = Data(frm).Tables("Enrollment")
-        grid.CurrentCell = grid.Rows(0).Cells(0)
+        ' Sorted by title, Math (course 10) is the second grid row but the first table row.
+        Click(grid, 1, -1)
+        grid.CurrentCell = grid.Rows(1).Cells(0)
         Assert.Equal(3, detail.RowCount)
         Assert.Equal("Emil", detail.Rows(1).Cells("Name").Value)
 
