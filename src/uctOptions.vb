@@ -274,7 +274,7 @@ Public Class uctOptions
             Dim row As DataGridViewRow = gridMain.SelectedRows(0)
             If row.IsNewRow Then 'paste after last row
                 Dim cliptext As String = Clipboard.GetText
-                For Each textrow As String In cliptext.Split(vbCr)
+                For Each textrow As String In cliptext.Replace(vbCrLf, vbCr).Split(vbCr)
                     If textrow.Trim <> "" Then
                         Dim values() As String = textrow.Split(vbTab)
                         ' A line must have exactly one value per grid column. A line that fails
@@ -292,6 +292,10 @@ Public Class uctOptions
                     End If
                 Next
                 gridMain.DataSource = mMainTable
+                ' Rebinding makes new columns with automatic sorting, so they are set back as above.
+                For Each col As DataGridViewColumn In gridMain.Columns
+                    col.SortMode = DataGridViewColumnSortMode.Programmatic
+                Next
             End If
         End If
     End Sub
@@ -387,10 +391,15 @@ Public Class uctOptions
                 ' Each linked row adds one "<>" term joined with AND, so parents that are already
                 ' linked are left out of the picker.
                 For Each drow In mDetailView.ToTable.Rows
+                    Dim value As String = drow.Item(fieldname)
+                    If mDetailParentTable.Columns(targetField).DataType Is GetType(String) Then
+                        ' Text keys are quoted as in gridMain_RowEnter.
+                        value = "'" & Replace(value, "'", "''") & "'"
+                    End If
                     If targetView.RowFilter = "" Then
-                        targetView.RowFilter = targetField & " <> " & drow.Item(fieldname)
+                        targetView.RowFilter = targetField & " <> " & value
                     Else
-                        targetView.RowFilter = targetView.RowFilter & "AND " & targetField & " <> " & drow.Item(fieldname)
+                        targetView.RowFilter = targetView.RowFilter & " AND " & targetField & " <> " & value
                     End If
                 Next
                 fSelect.Init(targetView)

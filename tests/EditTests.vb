@@ -164,31 +164,41 @@ Public Class EditTests
         grid.ClearSelection()
         grid.Rows(0).Selected = True
         CallPrivate(grid, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.C))
-        Assert.Equal("1" & vbTab & "1" & vbTab & "Ann", Clipboard.GetText.Trim)
+        Assert.Equal("Ann" & vbTab & "1" & vbTab & "1", Clipboard.GetText.Trim)
 
         CallPrivate(grid, "OnKeyDown", New KeyEventArgs(Keys.ControlKey Or Keys.Control))
-        Click(grid, 2, -1)
+        Click(grid, 0, -1)
         grid.ClearSelection()
-        grid.Columns(2).Selected = True
+        grid.Columns(0).Selected = True
         CallPrivate(grid, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.C))
         Assert.Contains("Name", Clipboard.GetText)
         Assert.Contains("Bob", Clipboard.GetText)
 
         ' A line with too few values and a value that does not convert are reported; the other
-        ' lines are still added.
+        ' lines, ended by CR LF, are still added.
         Click(grid, -1, 0)
         CallPrivate(grid, "OnKeyUp", New KeyEventArgs(Keys.None))
         ' Mono's grid selects the new row by its header only once a cell of it was entered.
         Click(grid, 1, grid.NewRowIndex)
         Click(grid, -1, grid.NewRowIndex)
-        Clipboard.SetText("4" & vbTab & "1" & vbTab & "Dan" & vbCrLf & "5" & vbTab & "2" & vbCrLf &
-                          "x" & vbTab & "1" & vbTab & "Eve" & vbCrLf & "6" & vbTab & "2" & vbTab & "Fay")
+        Clipboard.SetText("Dan" & vbTab & "4" & vbTab & "1" & vbCrLf & "Eve" & vbTab & "5" & vbCrLf &
+                          "Eve" & vbTab & "x" & vbTab & "1" & vbCrLf & "Fay" & vbTab & "6" & vbTab & "2")
         Dim errors As List(Of String) = AnswerMessageBoxes(DialogResult.OK, Sub() CallPrivate(grid, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.V)))
         Assert.Equal(2, errors.Count)
         Assert.Equal(Global.Talratra.XMLEditor.My.Resources.CopyPaste_Error, errors(0))
         Assert.Single(players.Select("ID = 4 AND Name = 'Dan'"))
         Assert.Single(players.Select("ID = 6 AND Name = 'Fay'"))
         Assert.Empty(players.Select("Name = 'Eve' OR ID = 5"))
+
+        ' After the paste a header click sorts once, and Ctrl+click still selects columns.
+        CallPrivate(grid, "OnKeyUp", New KeyEventArgs(Keys.None))
+        Click(grid, 0, -1)
+        Assert.Equal(SortOrder.Ascending, grid.SortOrder)
+        CallPrivate(grid, "OnKeyDown", New KeyEventArgs(Keys.ControlKey Or Keys.Control))
+        Click(grid, 0, -1)
+        Assert.Equal(DataGridViewSelectionMode.ColumnHeaderSelect, grid.SelectionMode)
+        ' Back to rows: Mono's grid fails in Dispose on a column selected after a rebinding.
+        Click(grid, -1, 0)
         frm.Dispose()
     End Sub
 
@@ -224,16 +234,16 @@ Public Class EditTests
         detail.CurrentCell = detail.Rows(2).Cells(0)
         Assert.Equal(1, PickFirst(Sub() CallPrivate(detail, "OnDoubleClick", EventArgs.Empty)))
         Assert.Equal(4, detail.RowCount)
-        Assert.Single(links.Select("CourseID = 10 AND StudentID = 300"))
+        Assert.Single(links.Select("CourseID = 10 AND StudentID = 'S300'"))
 
         TypeInto(detail, detail.Rows(0).Cells("Grade"), "X")
         detail.EndEdit()
-        Assert.Equal("X", links.Select("CourseID = 10 AND StudentID = 100")(0)("Grade"))
+        Assert.Equal("X", links.Select("CourseID = 10 AND StudentID = 'S100'")(0)("Grade"))
 
         detail.ClearSelection()
         detail.Rows(1).Selected = True
         CallPrivate(detail, "OnKeyDown", New KeyEventArgs(Keys.Delete))
-        Assert.Empty(links.Select("CourseID = 10 AND StudentID = 200"))
+        Assert.Empty(links.Select("CourseID = 10 AND StudentID = 'S200'"))
         frm.Dispose()
     End Sub
 

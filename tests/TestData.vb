@@ -1,8 +1,9 @@
 Imports System.IO
 
 ''' <summary>
-''' Writes the data that the editing tests open: a 1:N relation (Team - Player), an N:M relation
-''' (Course - Enrollment - Student) and the schema Club.xsd for the XSD repository.
+''' Writes the data that the editing tests open: a 1:N relation (Team - Player, the name first), an
+''' N:M relation (Course - Enrollment - Student, keyed by text) and the schema Club.xsd for the XSD
+''' repository.
 ''' </summary>
 Module TestData
 
@@ -14,9 +15,9 @@ Module TestData
         team.Columns.Add("Name", GetType(String))
         team.PrimaryKey = {team.Columns("TeamID")}
         Dim player As DataTable = ds.Tables.Add("Player")
+        player.Columns.Add("Name", GetType(String))
         player.Columns.Add("ID", GetType(Integer))
         player.Columns.Add("TeamID", GetType(Integer))
-        player.Columns.Add("Name", GetType(String))
         player.PrimaryKey = {player.Columns("ID")}
         ds.Relations.Add("Team_Player", team.Columns("TeamID"), player.Columns("TeamID"))
         Dim course As DataTable = ds.Tables.Add("Course")
@@ -24,13 +25,13 @@ Module TestData
         course.Columns.Add("Title", GetType(String))
         course.PrimaryKey = {course.Columns("CourseID")}
         Dim student As DataTable = ds.Tables.Add("Student")
-        student.Columns.Add("StudentID", GetType(Integer))
+        student.Columns.Add("StudentID", GetType(String))
         student.Columns.Add("Name", GetType(String))
         student.Columns.Add("Active", GetType(Boolean))
         student.PrimaryKey = {student.Columns("StudentID")}
         Dim enrollment As DataTable = ds.Tables.Add("Enrollment")
         enrollment.Columns.Add("CourseID", GetType(Integer))
-        enrollment.Columns.Add("StudentID", GetType(Integer))
+        enrollment.Columns.Add("StudentID", GetType(String))
         enrollment.Columns.Add("Grade", GetType(String))
         enrollment.PrimaryKey = {enrollment.Columns("CourseID"), enrollment.Columns("StudentID")}
         ds.Relations.Add("Course_Enrollment", course.Columns("CourseID"), enrollment.Columns("CourseID"))
@@ -38,17 +39,17 @@ Module TestData
 
         team.Rows.Add(1, "Red")
         team.Rows.Add(2, "Blue")
-        player.Rows.Add(1, 1, "Ann")
-        player.Rows.Add(2, 1, "Bob")
-        player.Rows.Add(3, 2, "Cid")
+        player.Rows.Add("Ann", 1, 1)
+        player.Rows.Add("Bob", 2, 1)
+        player.Rows.Add("Cid", 3, 2)
         course.Rows.Add(10, "Math")
         course.Rows.Add(20, "Art")
-        student.Rows.Add(100, "Dora", True)
-        student.Rows.Add(200, "Emil", False)
-        student.Rows.Add(300, "Fritz", True)
-        enrollment.Rows.Add(10, 100, "A")
-        enrollment.Rows.Add(10, 200, "B")
-        enrollment.Rows.Add(20, 300, "C")
+        student.Rows.Add("S100", "Dora", True)
+        student.Rows.Add("S200", "Emil", False)
+        student.Rows.Add("S300", "Fritz", True)
+        enrollment.Rows.Add(10, "S100", "A")
+        enrollment.Rows.Add(10, "S200", "B")
+        enrollment.Rows.Add(20, "S300", "C")
         Return ds
     End Function
 
