@@ -10,6 +10,7 @@ Public Class uctOptions
     Private mDetailParentRelation As DataRelation
     Private mDetailParentTable As DataTable
     Private mDetailView As DataView 'nur das aktuell gültige Detailview
+    Private mSchemaInline As Boolean = False
     Private mOnFill As Boolean = False
 
     Private mRelationType As RelationType = RelationType.None
@@ -46,8 +47,15 @@ Public Class uctOptions
 
             Dim fs As FileStream = mSettingsFile.Open(FileMode.Open)
             ' ReadSchema also applies any inline schema in the file before the rows are loaded.
-            mTypeSettings.ReadXml(fs, XmlReadMode.ReadSchema)
-            fs.Close()
+            Try
+                mTypeSettings.ReadXml(fs, XmlReadMode.ReadSchema)
+            Finally
+                fs.Close()
+            End Try
+            ' A schema of the file's own, and not the repository's, is written back by SaveData.
+            Dim inline As New DataSet
+            inline.ReadXml(mSettingsFile.FullName, XmlReadMode.ReadSchema)
+            mSchemaInline = Not schema.Exists And inline.Tables.Count > 0
 
             'find out the datatables for navigation
             lvNavigation.Items.Clear()
@@ -78,8 +86,11 @@ Public Class uctOptions
 
             ' FileMode.Create truncates an existing file before the dataset is written.
             Dim fs As FileStream = fInfo.Open(FileMode.Create)
-            mTypeSettings.WriteXml(fs)
-            fs.Close()
+            Try
+                mTypeSettings.WriteXml(fs, If(mSchemaInline, XmlWriteMode.WriteSchema, XmlWriteMode.IgnoreSchema))
+            Finally
+                fs.Close()
+            End Try
         End If
     End Sub
 

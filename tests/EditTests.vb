@@ -256,6 +256,15 @@ Public Class EditTests
         TypeInto(grid, grid.Rows(0).Cells("Name"), "Anna")
         frm.miSave.PerformClick()
         Assert.Contains("<Name>Anna</Name>", IO.File.ReadAllText(file.FullName))
+
+        ' A file with its own schema, not in the repository, keeps it: reopened, the key is there.
+        Dim own As New DataSet("Club")
+        own.Tables.Add(MakeClub().Tables("Team").Copy())
+        own.WriteXml(file.FullName, XmlWriteMode.WriteSchema)
+        frm.miLastProject01.PerformClick()
+        frm.miSave.PerformClick()
+        frm.miLastProject01.PerformClick()
+        Assert.Equal("TeamID", Data(frm).Tables("Team").PrimaryKey(0).ColumnName)
         frm.Dispose()
     End Sub
 
