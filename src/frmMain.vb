@@ -319,7 +319,7 @@ Public Class frmMain
     End Sub
 
     Private Sub miUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miUpdate.Click
-        Dim StartInfo As New ProcessStartInfo("http:\\www.talratra.example")
+        Dim StartInfo As New ProcessStartInfo("http://www.talratra.example")
         StartInfo.UseShellExecute = True
         Try
             Process.Start(StartInfo)
@@ -352,7 +352,8 @@ Public Class frmMain
     Private Sub SaveWindowPos()
 
         ' Stored in upper case, for example "MAXIMIZED" or "NORMAL", to match the comparison in
-        ' RestoreWindowPos.
+        ' RestoreWindowPos. A minimized window keeps what was stored before.
+        If Me.WindowState = FormWindowState.Minimized Then Exit Sub
         My.Settings.FormMain_State = UCase(Me.WindowState.ToString)
         My.Settings.FormMain_Height = Me.Height
         My.Settings.FormMain_Left = Me.Left

@@ -6,6 +6,9 @@ Public Class frmSplash
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
+        ' In the form's components, the timer is disposed with the form.
+        components = New System.ComponentModel.Container
+        components.Add(mTimer)
 
     End Sub
 

@@ -12,6 +12,6 @@ Public Module modConstants
     ''' </summary>
     Public FORM_TITEL As String = "TALRATRA XML-Editor"
     Public Const UPDATEAVAILABLE As Boolean = True
-    Public Const UPDATEURL As String = "http:\\www.talratra.example"
+    Public Const UPDATEURL As String = "http://www.talratra.example"
 
 End Module

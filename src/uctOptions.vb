@@ -238,7 +238,7 @@ Public Class uctOptions
             ' switches back.
             If e.RowIndex = -1 Then 'Column > select Columns
                 gridMain.SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect
-                If gridMain.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect Then
+                If gridMain.SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect And e.ColumnIndex > -1 Then
                     gridMain.Columns(e.ColumnIndex).Selected = True
                 End If
             ElseIf e.ColumnIndex = -1 Then 'set back 
