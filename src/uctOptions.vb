@@ -54,8 +54,8 @@ Public Class uctOptions
             End Try
             ' A schema of the file's own, and not the repository's, is written back by SaveData.
             Dim inline As New DataSet
-            inline.ReadXml(mSettingsFile.FullName, XmlReadMode.ReadSchema)
-            mSchemaInline = Not schema.Exists And inline.Tables.Count > 0
+            If Not schema.Exists Then inline.ReadXml(mSettingsFile.FullName, XmlReadMode.ReadSchema)
+            mSchemaInline = inline.Tables.Count > 0
 
             'find out the datatables for navigation
             lvNavigation.Items.Clear()
