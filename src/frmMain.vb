@@ -39,9 +39,9 @@ Public Class frmMain
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         SetTitel()
         Icon = My.Resources.TALRATRA_ICON
-        miSeperator3.Available = True
-        miUpdate.Available = True
-        miAbout.Text = My.Resources.FrmMain_About.Replace("{COMPANYNAME}", "TALRATRA")
+        miSeperator3.Available = UPDATEAVAILABLE
+        miUpdate.Available = UPDATEAVAILABLE
+        miAbout.Text = My.Resources.FrmMain_About.Replace("{COMPANYNAME}", THECOMPANYNAME)
 
         'Settings aus altem Projekt übernehmen
         If Not My.Settings.SettingsUpdated Then
@@ -319,7 +319,7 @@ Public Class frmMain
     End Sub
 
     Private Sub miUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles miUpdate.Click
-        Dim StartInfo As New ProcessStartInfo("http://www.talratra.example")
+        Dim StartInfo As New ProcessStartInfo(UPDATEURL)
         StartInfo.UseShellExecute = True
         Try
             Process.Start(StartInfo)
