@@ -251,7 +251,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub frmMain_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmMain_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         ' FormClosing, as Mono's Application.Exit raises no FormClosed.
 
         ' The list is written before the save prompt, and Save also stores the window bounds and

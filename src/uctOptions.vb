@@ -139,7 +139,7 @@ Public Class uctOptions
                 Dim col As DataGridViewColumn
                 For Each col In gridMain.Columns
                     ' Programmatic sorting lets Ctrl+header click select a column. Plain header
-                    ' clicks sort through gridMain_CellClick.
+                    ' clicks sort through gridMain_MouseClick.
                     col.SortMode = DataGridViewColumnSortMode.Programmatic
                 Next
             End If
@@ -227,29 +227,29 @@ Public Class uctOptions
         End If
     End Sub
     ''' <summary>
-    ''' CellClick carries no modifier state, so KeyDown and KeyUp record whether Ctrl is held.
+    ''' A mouse click carries no modifier state, so KeyDown and KeyUp record whether Ctrl is held.
     ''' </summary>
     Private ControlKeyPressed As Boolean = False
-    Private Sub gridMain_CellClick(ByVal sender As Object, ByVal m As System.Windows.Forms.MouseEventArgs) Handles gridMain.MouseClick
+    Private Sub gridMain_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles gridMain.MouseClick
         ' Mono raises CellClick for no header, so the clicked cell or header is found here.
-        Dim e As DataGridView.HitTestInfo = gridMain.HitTest(m.X, m.Y)
+        Dim hit As DataGridView.HitTestInfo = gridMain.HitTest(e.X, e.Y)
         If ControlKeyPressed Then
             ' Ctrl+click on a header switches to column selection. Ctrl+click on a row header
             ' switches back.
-            If e.RowIndex = -1 Then 'Column > select Columns
+            If hit.RowIndex = -1 Then 'Column > select Columns
                 gridMain.SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect
-                If gridMain.SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect And e.ColumnIndex > -1 Then
-                    gridMain.Columns(e.ColumnIndex).Selected = True
+                If gridMain.SelectionMode = DataGridViewSelectionMode.ColumnHeaderSelect And hit.ColumnIndex > -1 Then
+                    gridMain.Columns(hit.ColumnIndex).Selected = True
                 End If
-            ElseIf e.ColumnIndex = -1 Then 'set back 
+            ElseIf hit.ColumnIndex = -1 Then 'set back 
                 gridMain.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
             End If
         Else
             ' A plain click always returns to row selection. On a header, the first click sorts
             ' ascending and further clicks on the same column toggle the direction.
             gridMain.SelectionMode = DataGridViewSelectionMode.RowHeaderSelect
-            If e.ColumnIndex > -1 And e.RowIndex = -1 Then
-                Dim col As DataGridViewColumn = gridMain.Columns(e.ColumnIndex)
+            If hit.ColumnIndex > -1 And hit.RowIndex = -1 Then
+                Dim col As DataGridViewColumn = gridMain.Columns(hit.ColumnIndex)
                 If gridMain.SortedColumn Is col Then
                     If gridMain.SortOrder = SortOrder.Ascending Then
                         gridMain.Sort(col, System.ComponentModel.ListSortDirection.Descending)
