@@ -8,7 +8,7 @@ Public Class frmInfo
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
 
-        Me.Icon = CType(My.Resources.ResourceManager.GetObject("TALRATRA_ICON"), System.Drawing.Icon)
+        Me.Icon = My.Resources.TALRATRA_ICON
 
         Me.Text = My.Resources.FrmInfo_Text
         Me.lblProductName.Text = My.Resources.FrmInfo_ProductName

@@ -8,7 +8,7 @@ Public Class frmOptions
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
 
-        Me.Icon = CType(My.Resources.ResourceManager.GetObject("TALRATRA_ICON"), System.Drawing.Icon)
+        Me.Icon = My.Resources.TALRATRA_ICON
 
         ' init dialog
         Me.txtXSDRepository.Text = My.Settings.XSDRepository

@@ -9,7 +9,7 @@ Public Class frmSelect
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
 
-        Me.Icon = CType(My.Resources.ResourceManager.GetObject("TALRATRA_ICON"), System.Drawing.Icon)
+        Me.Icon = My.Resources.TALRATRA_ICON
 
     End Sub
 

@@ -17,7 +17,7 @@ Public Class frmSplash
 
     Private Sub frmSplash_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Me.Icon = CType(My.Resources.ResourceManager.GetObject("TALRATRA_ICON"), System.Drawing.Icon)
+        Me.Icon = My.Resources.TALRATRA_ICON
 
         ' The label counts seconds since load; the timer runs for as long as the form exists.
         mTimer.Interval = 1000
@@ -26,9 +26,9 @@ Public Class frmSplash
 
         ' The picture depends on whether the clock minute is even or odd at load.
         If Now.Minute Mod 2 = 0 Then
-            Me.PictureBox1.Image = CType(My.Resources.ResourceManager.GetObject("TALRATRA01"), System.Drawing.Image)
+            Me.PictureBox1.Image = My.Resources.TALRATRA01
         Else
-            Me.PictureBox1.Image = CType(My.Resources.ResourceManager.GetObject("TALRATRA02"), System.Drawing.Image)
+            Me.PictureBox1.Image = My.Resources.TALRATRA02
         End If
 
     End Sub

@@ -298,7 +298,7 @@ Public Class uctOptions
                                 MsgBox(ex.Message, , modConstants.FORM_TITEL)
                             End Try
                         Else
-                            MsgBox(My.Resources.Resources.CopyPaste_Error)
+                            MsgBox(My.Resources.CopyPaste_Error)
                         End If
                     End If
                 Next
