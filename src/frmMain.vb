@@ -1,7 +1,6 @@
 Option Explicit On
 
 Imports System.IO
-Imports System.Runtime.InteropServices
 
 Public Class frmMain
 
