@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Jobs 2 to 12: open, XSD repository, browse, edit, pick, sort, copy and paste, details, save.
+''' Open, XSD repository, browse, edit, pick, sort, copy and paste, details, save.
 ''' </summary>
 Public Class EditTests
 

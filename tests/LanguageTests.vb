@@ -2,7 +2,7 @@ Imports System.Globalization
 Imports System.Threading
 
 ''' <summary>
-''' Job 19: the Language setting chooses German or English.
+''' The Language setting chooses German or English.
 ''' </summary>
 Public Class LanguageTests
 

@@ -1,7 +1,7 @@
 Imports System.IO
 
 ''' <summary>
-''' Jobs 13, 14 and 16: recent files, the save question on close, window and splitter kept.
+''' Recent files, the save question on close, window and splitter kept.
 ''' </summary>
 Public Class MainWindowTests
 

@@ -1,7 +1,7 @@
 Imports Talratra.XMLEditor
 
 ''' <summary>
-''' Jobs 1, 15 and 18: start, options and About.
+''' Start, options and About.
 ''' </summary>
 Public Class StartTests
 
